@@ -5,7 +5,9 @@ Public Class FrnGeavCenter
     ''' <summary>
     ''' Milliseconds since system start, used to time the three-second hide of the CoG marker.
     ''' </summary>
-    Public Declare Function GetTickCount Lib "KERNEL32" () As Int32
+    Public Shared Function GetTickCount() As Int32
+        Return Environment.TickCount
+    End Function
 
     Public Sub New()
         MyBase.New()
@@ -944,7 +946,7 @@ Public Class FrnGeavCenter
                 FileClose(iFL)
 
                 ' nudSize is set only after all rows are filled.
-                Me.nudSize.Text = CStr([iN])
+                Me.nudSize.Value = [iN]
 
             Catch ex As Exception
                 ' If the file is busy, the read is retried once the user agrees. Err.Number 62 is
@@ -1042,7 +1044,7 @@ Public Class FrnGeavCenter
 
     End Sub
     ''' <summary>
-    ''' Lists files in the current directory named like "...\CoGnn_Example.txt". nI1 - nI2 = 6 means
+    ''' Lists files in the current directory named like "...\CoGnn_Example.txt" ("/" on Mono). nI1 - nI2 = 6 means
     ''' exactly two characters lie between "\CoG" and "_Example.txt", and those become the combo
     ''' item, e.g. "CoG03_Example.txt" gives "03". SamplesFiles keeps the same order, so an item's
     ''' index finds its path.
@@ -1066,7 +1068,7 @@ Public Class FrnGeavCenter
 
                 nI1 = FNs(i).LastIndexOf("_Example.txt")
                 If nI1 > 0 Then
-                    nI2 = FNs(i).LastIndexOf("\CoG")
+                    nI2 = FNs(i).LastIndexOf(Path.DirectorySeparatorChar & "CoG")
                     If nI2 > 0 Then
                         If nI1 - nI2 = 6 Then
                             Fn = FNs(i)
