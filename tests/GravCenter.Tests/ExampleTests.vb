@@ -2,7 +2,7 @@ Public Class ExampleTests
 
     <Fact>
     Public Sub ChoosingAnExampleLoadsItsCellsAndShowsItsGraph()
-        Using Frm As FrnGeavCenter = MainForm.Open("CoG03_Example.txt")
+        Using Frm As FrnGeavCenter = MainForm.Open(Sub() MainForm.CopyExample("CoG03_Example.txt"))
             Assert.Equal({"03"}, Frm.cbxSampleFiles.Items.Cast(Of String)())
             Frm.cbxSampleFiles.SelectedIndex = 0
             Assert.Equal(3D, Frm.nudSize.Value)
