@@ -1,10 +1,14 @@
 Public Class SettingsFormTests
 
+    Private Function OpenLimits(Frm As FrnGeavCenter) As FrmGraphSettings
+        Frm.btnGraphSettings.PerformClick()
+        Return MainForm.Settings(Frm)
+    End Function
+
     <Fact>
     Public Sub InvalidLimitLocksTheInputsOfBothWindowsUntilPutRight()
         Using Frm As FrnGeavCenter = MainForm.Open()
-            Frm.btnGraphSettings.PerformClick()
-            Dim Limits As FrmGraphSettings = MainForm.Settings(Frm)
+            Dim Limits As FrmGraphSettings = OpenLimits(Frm)
             Dim Others As Control() = {Limits.txtXMin, Limits.btnOk, Frm.txtX(1), Frm.btnProduceReport, Frm.btnRefreshReport}
             Limits.txtXMax.Text = "abc"
             Assert.Equal("Invalid Value", Limits.LbLErrMsg.Text)
@@ -21,8 +25,7 @@ Public Class SettingsFormTests
     <Fact>
     Public Sub EachLimitMustKeepEveryCellInside()
         Using Frm As FrnGeavCenter = MainForm.Open()
-            Frm.btnGraphSettings.PerformClick()
-            Dim Limits As FrmGraphSettings = MainForm.Settings(Frm)
+            Dim Limits As FrmGraphSettings = OpenLimits(Frm)
             For Each Check In {Tuple.Create(Limits.txtXMax, "459", "Value out of range: [460, 100000]"),
                                Tuple.Create(Limits.txtXMin, "61", "Value out of range: [-100000, 60]"),
                                Tuple.Create(Limits.txtYMax, "249", "Value out of range: [250, 100000]"),
@@ -39,8 +42,7 @@ Public Class SettingsFormTests
     <Fact>
     Public Sub OkRedrawsTheGraphWithTheNewLimits()
         Using Frm As FrnGeavCenter = MainForm.Open()
-            Frm.btnGraphSettings.PerformClick()
-            Dim Limits As FrmGraphSettings = MainForm.Settings(Frm)
+            Dim Limits As FrmGraphSettings = OpenLimits(Frm)
             Limits.txtXMax.Text = "1000"
             Limits.btnOk.PerformClick()
             Assert.False(Limits.Visible)
@@ -53,8 +55,7 @@ Public Class SettingsFormTests
     <Fact>
     Public Sub ClosingHidesButFirstRestoresTheLastGoodValue()
         Using Frm As FrnGeavCenter = MainForm.Open()
-            Frm.btnGraphSettings.PerformClick()
-            Dim Limits As FrmGraphSettings = MainForm.Settings(Frm)
+            Dim Limits As FrmGraphSettings = OpenLimits(Frm)
             Limits.txtYMax.Text = "abc"
             Limits.Close()
             Assert.True(Limits.Visible)
