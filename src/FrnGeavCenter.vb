@@ -1771,7 +1771,6 @@ Public Class FrnGeavCenter
 
         iSz = 11
         Me.LbLLoadCells(ind).Top = CInt(FH + iY) - iSz
-        Me.LbLLoadCells(ind).Left = -99
 
         Me.LbLLoadCells(ind).Left = CInt(FW + iX) - iSz
 
