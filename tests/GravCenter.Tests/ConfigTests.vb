@@ -34,6 +34,20 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub ConfigCutShortIsKeptAsBadAndDefaultsAreUsed()
+        Dim CutShort As String() = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CoG03_Example.txt")).Take(12).ToArray()
+        Dim Frm As FrnGeavCenter = Nothing
+        ' The file goes at each message, so a cut-short file taken for a busy one ends its retries.
+        Dim Shown As List(Of String) = MainForm.AnsweringOk(Sub() Frm = MainForm.Open(Sub() File.WriteAllLines("GravCenterConfig.txt", CutShort)), Sub() File.Delete("GravCenterConfig.txt"))
+        Using Frm
+            Assert.Equal({"Attention"}, Shown)
+            Assert.Equal(CutShort, File.ReadAllLines("Bad_GravCenterConfig.txt"))
+            Assert.Equal("Total       100", Frm.LbLReportFooter1.Text.TrimEnd())
+            Assert.Equal("Center of Gravity  256.00   142.00", Frm.LbLReportFooter2.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FileHeldByAnotherProgramIsWrittenOnRetry()
         Using Frm As FrnGeavCenter = MainForm.Open()
             Frm.txtWGT(1).Text = "40"
