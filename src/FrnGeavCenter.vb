@@ -794,7 +794,7 @@ Public Class FrnGeavCenter
                 FileOpen(FL, csFileGravCenterConfig, OpenMode.Output)
 
                 PrintLine(FL, csFileGravCenterConfig)
-                PrintLine(FL, "Number of Load Cells: " & nudSize.Text)
+                PrintLine(FL, "Number of Load Cells: " & nudSize.Value)
                 PrintLine(FL, "Length unit: " & cbxXY_Unit.Text)
                 PrintLine(FL, "Length Digits: " & cbxXY_Digits.Text)
                 PrintLine(FL, "Weight unit: " & cbxWGT_unit.Text)
@@ -806,7 +806,7 @@ Public Class FrnGeavCenter
                 xMinC = CSng(txtX(1).Text)
                 yMaxC = CSng(txtY(1).Text)
                 yMinC = CSng(txtY(1).Text)
-                For i = 1 To CInt(nudSize.Text)
+                For i = 1 To CInt(nudSize.Value)
                     If xMaxC < CDbl(txtX(i).Text) Then xMaxC = CSng(txtX(i).Text)
                     If xMinC > CDbl(txtX(i).Text) Then xMinC = CSng(txtX(i).Text)
                     If yMaxC < CDbl(txtY(i).Text) Then yMaxC = CSng(txtY(i).Text)

@@ -4,6 +4,9 @@ Public Class CellCountTests
     Public Sub CellCountShowsItsRowsAndMarkersAndRedoesTheView()
         Using Frm As FrnGeavCenter = MainForm.Open()
             Frm.nudSize.Value = 2
+            Dim Saved As String() = File.ReadAllLines("GravCenterConfig.txt")
+            Assert.Contains("Number of Load Cells: 2", Saved)
+            Assert.DoesNotContain("X3: 460", Saved)
             Assert.True(Frm.txtX(2).Visible)
             Assert.False(Frm.txtX(3).Visible Or Frm.txtX(4).Visible)
             Assert.Equal("Total        46" & vbCrLf, Frm.LbLReportFooter1.Text)
