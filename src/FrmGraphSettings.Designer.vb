@@ -114,7 +114,7 @@ Partial Class FrmGraphSettings
         Me.LbLErrMsg.Name = "LbLErrMsg"
         Me.LbLErrMsg.Size = New System.Drawing.Size(451, 30)
         Me.LbLErrMsg.TabIndex = 120
-        Me.LbLErrMsg.Text = "LbLErrMsg"
+        Me.LbLErrMsg.Text = ""
         Me.LbLErrMsg.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'TimerErrMsg

@@ -54,12 +54,17 @@ Public Class SettingsFormTests
 
     <Fact>
     Public Sub ClosingHidesButFirstRestoresTheLastGoodValue()
-        Using Frm As FrnGeavCenter = MainForm.Open()
+        ' Limits equal to the boxes' first values change no text as they load.
+        Dim Config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CoG03_Example.txt")).Replace("Y_Max: 800", "Y_Max: 1000")
+        Using Frm As FrnGeavCenter = MainForm.Open(Sub() File.WriteAllText("GravCenterConfig.txt", Config))
             Dim Limits As FrmGraphSettings = OpenLimits(Frm)
+            Limits.Close()
+            Assert.False(Limits.Visible)
+            Limits = OpenLimits(Frm)
             Limits.txtYMax.Text = "abc"
             Limits.Close()
             Assert.True(Limits.Visible)
-            Assert.Equal("300", Limits.txtYMax.Text)
+            Assert.Equal("1000", Limits.txtYMax.Text)
             Assert.Equal("", Limits.LbLErrMsg.Text)
             Limits.Close()
             Assert.False(Limits.Visible Or Limits.IsDisposed)
