@@ -110,6 +110,7 @@ Public Class FrmGraphSettings
         MasterForm.btnProduceReport.Enabled = FT
         MasterForm.btnGraphSettings.Enabled = FT
         MasterForm.btnRefreshReport.Enabled = FT
+        MasterForm.nudSize.Enabled = FT
         ' The failing box is in Coll_XY too, so it is re-enabled to stay editable.
         sender.Enabled = True
         sender.Focus()

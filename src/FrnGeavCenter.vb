@@ -1666,8 +1666,9 @@ Public Class FrnGeavCenter
     End Sub
 
     ''' <summary>
-    ''' While a field is invalid (FT False), every control in Coll_WXY and the action buttons are
-    ''' disabled. The offending box stays enabled and focused so it must be corrected first. Nothing
+    ''' While a field is invalid (FT False), every control in Coll_WXY, the action buttons and the
+    ''' cell count are disabled. The offending box stays enabled and focused so it must be
+    ''' corrected first. Nothing
     ''' happens until Form1__Load sets Flag___ready, so texts set during start-up cause no
     ''' highlighting.
     ''' </summary>
@@ -1691,6 +1692,7 @@ Public Class FrnGeavCenter
         Me.btnGraphSettings.Enabled = FT
         Me.btnShowGraph.Enabled = FT
         Me.btnRefreshReport.Enabled = FT
+        Me.nudSize.Enabled = FT
         sender.Enabled = True
         sender.Focus()
 

@@ -15,6 +15,7 @@ Public Class SettingsFormTests
             Assert.True(Limits.LbLErrMsg.Visible And Limits.txtXMax.Enabled)
             Assert.Equal(Color.Yellow, Limits.txtXMax.BackColor)
             Assert.All(Others, Sub(Ctrl) Assert.False(Ctrl.Enabled))
+            Assert.False(Frm.nudSize.Enabled)
             Limits.txtXMax.Text = "600"
             Assert.False(Limits.LbLErrMsg.Visible)
             Assert.Equal(Color.White, Limits.txtXMax.BackColor)
