@@ -848,6 +848,7 @@ Public Class FrnGeavCenter
                 If Is_file_busy_By_other_Appl(ex, FL, csFileGravCenterConfig) Then
                     Continue Do
                 End If
+                FileClose(FL)
             End Try
 
             Exit Do
