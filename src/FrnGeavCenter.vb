@@ -1667,9 +1667,9 @@ Public Class FrnGeavCenter
     End Sub
 
     ''' <summary>
-    ''' While a field is invalid (FT False), every control in Coll_WXY, the action buttons and the
-    ''' cell count are disabled. The offending box stays enabled and focused so it must be
-    ''' corrected first. Nothing
+    ''' While a field is invalid (FT False), every control in Coll_WXY, the action buttons, the
+    ''' cell count and the examples are disabled. The offending box stays enabled and focused so it
+    ''' must be corrected first. Nothing
     ''' happens until Form1__Load sets Flag___ready, so texts set during start-up cause no
     ''' highlighting.
     ''' </summary>
@@ -1694,6 +1694,7 @@ Public Class FrnGeavCenter
         Me.btnShowGraph.Enabled = FT
         Me.btnRefreshReport.Enabled = FT
         Me.nudSize.Enabled = FT
+        Me.cbxSampleFiles.Enabled = FT
         sender.Enabled = True
         sender.Focus()
 

@@ -3,7 +3,7 @@ Public Class InputCheckTests
     <Fact>
     Public Sub InvalidWeightLocksOtherInputsUntilPutRight()
         Using Frm As FrnGeavCenter = MainForm.Open()
-            Dim Others As Control() = {Frm.txtX(1), Frm.txtWGT(3), Frm.btnProduceReport, Frm.btnGraphSettings, Frm.btnRefreshReport, Frm.btnShowGraph, Frm.nudSize}
+            Dim Others As Control() = {Frm.txtX(1), Frm.txtWGT(3), Frm.btnProduceReport, Frm.btnGraphSettings, Frm.btnRefreshReport, Frm.btnShowGraph, Frm.nudSize, Frm.cbxSampleFiles}
             Frm.txtWGT(2).Text = "abc"
             Assert.Equal("Invalid Value", Frm.LbLErrMsg.Text)
             Assert.True(Frm.LbLErrMsg.Visible And Frm.TimerErrMsg.Enabled And Frm.txtWGT(2).Enabled)
