@@ -35,7 +35,7 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub ConfigCutShortIsKeptAsBadAndDefaultsAreUsed()
-        Dim CutShort As String() = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CoG03_Example.txt")).Take(12).ToArray()
+        Dim CutShort As String() = File.ReadAllLines(MainForm.ExamplePath("CoG03_Example.txt")).Take(12).ToArray()
         Dim Frm As FrnGeavCenter = Nothing
         ' The file goes at each message, so a cut-short file taken for a busy one ends its retries.
         Dim Shown As List(Of String) = MainForm.AnsweringOk(Sub() Frm = MainForm.Open(Sub() File.WriteAllLines("GravCenterConfig.txt", CutShort)), Sub() File.Delete("GravCenterConfig.txt"))

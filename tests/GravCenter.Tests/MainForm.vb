@@ -24,8 +24,13 @@ Module MainForm
         Return Frm
     End Function
 
+    ' The example files that the build lays beside the program.
+    Function ExamplePath(Name As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name)
+    End Function
+
     Sub CopyExample(Name As String)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Name)
+        File.Copy(ExamplePath(Name), Name)
     End Sub
 
     ' Runs the form's timers and events until Done is true or Seconds have passed.

@@ -56,7 +56,7 @@ Public Class SettingsFormTests
     <Fact>
     Public Sub ClosingHidesButFirstRestoresTheLastGoodValue()
         ' Limits equal to the boxes' first values change no text as they load.
-        Dim Config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CoG03_Example.txt")).Replace("Y_Max: 800", "Y_Max: 1000")
+        Dim Config As String = File.ReadAllText(MainForm.ExamplePath("CoG03_Example.txt")).Replace("Y_Max: 800", "Y_Max: 1000")
         Using Frm As FrnGeavCenter = MainForm.Open(Sub() File.WriteAllText("GravCenterConfig.txt", Config))
             Dim Limits As FrmGraphSettings = OpenLimits(Frm)
             Limits.Close()
