@@ -50,18 +50,18 @@ Public Class FrnGeavCenter
     ' This flag indicate that program  initializing process is finished
     Dim Flag_ready As Boolean = False
     ''' <summary>
-    ''' Flag_ready guards row layout while CreatePoints runs. Flag___ready is set once at the end of
+    ''' Flag_ready guards row layout while CreatePoints runs. Flag_LoadDone is set once at the end of
     ''' start-up and gates Do_Coll_WXY_Enabled.
     ''' </summary>
-    Dim Flag___ready As Boolean = False
+    Dim Flag_LoadDone As Boolean = False
 
     ''' <summary>
     ''' These are column end positions for the fixed-width report. With DD = 3, WgtIndex = 14,
     ''' X_Index = 21 + 3 = 24 and Y_Index = 33. Their differences give the padded widths: 13 for
-    ''' weight (less LoadCellIndex), 10 for X and 9 for Y. RreportWidth is 580 px.
+    ''' weight (less LoadCellIndex), 10 for X and 9 for Y. ReportWidth is 580 px.
     ''' </summary>
     Dim DD As Integer = 3
-    Dim RreportWidth As Integer = 550 + 10 * DD
+    Dim ReportWidth As Integer = 550 + 10 * DD
     Dim LoadCellIndex As Integer = 1
     ''' <summary>
     ''' The footer X width is X_Index - CoGIndex2 = 8. After the 17 characters of "Center of
@@ -117,7 +117,7 @@ Public Class FrnGeavCenter
     ''' <summary>
     ''' Set to request a redraw of the graph on a coming TimerPic tick.
     ''' </summary>
-    Public Flag_XXXX As Boolean = False
+    Public Flag_RedrawGraph As Boolean = False
     Dim TimerPicCounter As Integer = 0
     Dim m_Brush As Brush
 
@@ -523,9 +523,9 @@ Public Class FrnGeavCenter
 
             Application.DoEvents()
             ' Only from here on do validation errors disable controls.
-            Flag___ready = True
+            Flag_LoadDone = True
 
-            Me.Flag_XXXX = True
+            Me.Flag_RedrawGraph = True
 
             Me.Top = 0
             Me.Left = 0
@@ -590,13 +590,13 @@ Public Class FrnGeavCenter
             .LbLReportCaption2.Text = Out2
             .LbLReportCaption3.Text = Out3
 
-            .LbLOutput.Width = RreportWidth
-            .LbLReportHeader.Width = RreportWidth
-            .LbLReportTime.Width = RreportWidth
-            .LbLReportCaption1.Width = RreportWidth
-            .LbLReportCaption2.Width = RreportWidth
-            .LbLReportCaption3.Width = RreportWidth
-            .LbLReport.Width = RreportWidth
+            .LbLOutput.Width = ReportWidth
+            .LbLReportHeader.Width = ReportWidth
+            .LbLReportTime.Width = ReportWidth
+            .LbLReportCaption1.Width = ReportWidth
+            .LbLReportCaption2.Width = ReportWidth
+            .LbLReportCaption3.Width = ReportWidth
+            .LbLReport.Width = ReportWidth
 
             .LbLReportHeader.Left = ind
             .LbLReportTime.Left = ind
@@ -607,15 +607,15 @@ Public Class FrnGeavCenter
 
 
 
-            .LbLReportFooter1.Width = RreportWidth
-            .LbLReportFooter2.Width = RreportWidth
+            .LbLReportFooter1.Width = ReportWidth
+            .LbLReportFooter2.Width = ReportWidth
             .LbLReportFooter1.Left = ind
             .LbLReportFooter2.Left = ind
 
 
             .LbLReportTime.Text = Me.Show_NowDate
             .LbLReport.Visible = True
-            Me.Width = .LbLReportFooter2.Left + RreportWidth + 33
+            Me.Width = .LbLReportFooter2.Left + ReportWidth + 33
 
         End With
 
@@ -708,7 +708,7 @@ Public Class FrnGeavCenter
         iHeight = iDH
         If iEH > iHeight Then iHeight = iEH
         Me.Height = iHeight
-        Me.Flag_XXXX = True
+        Me.Flag_RedrawGraph = True
         If Me.nudSizeCounter > 0 Then
             If Me.GrGraph.Visible Then ProduceReport("G") Else ProduceReport("")
         End If
@@ -1098,7 +1098,7 @@ Public Class FrnGeavCenter
     ''' </summary>
     Public Sub Show_graph2D(ByVal FT As Boolean)
 
-        Me.Flag_XXXX = True
+        Me.Flag_RedrawGraph = True
         Me.GrGraph.Visible = FT
         Me.LbLReportCaption1.Visible = Not FT
         Me.LbLReportCaption2.Visible = Not FT
@@ -1126,17 +1126,17 @@ Public Class FrnGeavCenter
     End Sub
 
     ''' <summary>
-    ''' Redraws while Flag_XXXX is set. A successful Create____Graph clears the flag itself;
+    ''' Redraws while Flag_RedrawGraph is set. A successful Create_Graph clears the flag itself;
     ''' otherwise TimerPicCounter clears it after four ticks.
     ''' </summary>
     Private Sub TimerPic_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerPic.Tick
 
-        If Flag_XXXX Then
-            Me.Create____Graph()
+        If Flag_RedrawGraph Then
+            Me.Create_Graph()
             TimerPicCounter += 1
             If TimerPicCounter > 3 Then
 
-                Flag_XXXX = False
+                Flag_RedrawGraph = False
                 TimerPicCounter = 0
             End If
         End If
@@ -1158,11 +1158,11 @@ Public Class FrnGeavCenter
     ''' with CreateGraphics outside the paint cycle.
     ''' </summary>
     Private Sub picGraph_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picGraph.Paint
-        Me.Flag_XXXX = True
+        Me.Flag_RedrawGraph = True
 
     End Sub
 
-    Public Sub Create____Graph()
+    Public Sub Create_Graph()
 
 
         Dim i As Integer = 0
@@ -1250,7 +1250,7 @@ Public Class FrnGeavCenter
 
 
             ' Drawing made through CreateGraphics is not kept by the control and is lost on the
-            ' next repaint. That is why painting only sets Flag_XXXX and TimerPic redraws.
+            ' next repaint. That is why painting only sets Flag_RedrawGraph and TimerPic redraws.
             myGraphics = picGraph.CreateGraphics()
             myYGraphics = PicYscale.CreateGraphics
             Me.myXGraphics = Me.PicXscale.CreateGraphics
@@ -1351,7 +1351,7 @@ Public Class FrnGeavCenter
 
 
             Me.GrGraph.Visible = True
-            Me.Flag_XXXX = False
+            Me.Flag_RedrawGraph = False
             ' The overlap warning is only refreshed while the CoG marker is shown. While a click
             ' has hidden it, TimerErrMsg_Tick owns LbLErrMsg.
             If Me.StartTimeCoGinVisible = 0 Then
@@ -1554,7 +1554,7 @@ Public Class FrnGeavCenter
         Fn = Me.SamplesFiles(iInd)
         InitMinimax()
         Me.Load_Config(Fn)
-        Me.Flag_XXXX = True
+        Me.Flag_RedrawGraph = True
         Is_OK = Is_TestingGraphLimits_OK()
         If Is_OK Then ProduceReport("G")
 
@@ -1670,13 +1670,13 @@ Public Class FrnGeavCenter
     ''' While a field is invalid (FT False), every control in Coll_WXY, the action buttons, the
     ''' cell count and the examples are disabled. The offending box stays enabled and focused so it
     ''' must be corrected first. Nothing
-    ''' happens until Form1__Load sets Flag___ready, so texts set during start-up cause no
+    ''' happens until Form1__Load sets Flag_LoadDone, so texts set during start-up cause no
     ''' highlighting.
     ''' </summary>
     Public Sub Do_Coll_WXY_Enabled(ByVal sender As System.Windows.Forms.TextBox, ByVal FT As Boolean)
         Dim ctrl As Control
 
-        If Not Flag___ready Then Exit Sub
+        If Not Flag_LoadDone Then Exit Sub
 
         If Not FT Then
             CType(sender, System.Windows.Forms.TextBox).BackColor = Color.Yellow
@@ -1747,7 +1747,7 @@ Public Class FrnGeavCenter
 
     Private Sub btnShowGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowGraph.Click
         Dim Is_OK As Boolean
-        Me.Flag_XXXX = True
+        Me.Flag_RedrawGraph = True
         Is_OK = Is_TestingGraphLimits_OK()
         If Is_OK Then ProduceReport("G")
     End Sub
@@ -1768,7 +1768,7 @@ Public Class FrnGeavCenter
         fGraphWidth = Me.picGraph.Width
         fGraphHeight = Me.picGraph.Height
 
-        Dim sName, Toot_Tip_Text As String
+        Dim sName, Tool_Tip_Text As String
         Dim iX, iY, iSz As Integer
         iX = CInt(Me.GetPicWWgt(CSng(Me.txtX(ind).Text)))
         iY = CInt(Me.GetPicHWgt(CSng(Me.txtY(ind).Text)))
@@ -1785,9 +1785,9 @@ Public Class FrnGeavCenter
             sName = "LC" & CStr(ind)
 
         End If
-        Toot_Tip_Text = sName & ":  W = " & Me.txtWGT(ind).Text & " (" & Me.cbxWGT_unit.Text & ")"
-        Toot_Tip_Text = Toot_Tip_Text & vbCrLf & "X = " & txtX(ind).Text & " (" & Me.cbxXY_Unit.Text & ")" & ",  Y = " & Me.txtY(ind).Text & " (" & Me.cbxXY_Unit.Text & ")"
-        Me.ToolTip1.SetToolTip(Me.LbLLoadCells(ind), Toot_Tip_Text)
+        Tool_Tip_Text = sName & ":  W = " & Me.txtWGT(ind).Text & " (" & Me.cbxWGT_unit.Text & ")"
+        Tool_Tip_Text = Tool_Tip_Text & vbCrLf & "X = " & txtX(ind).Text & " (" & Me.cbxXY_Unit.Text & ")" & ",  Y = " & Me.txtY(ind).Text & " (" & Me.cbxXY_Unit.Text & ")"
+        Me.ToolTip1.SetToolTip(Me.LbLLoadCells(ind), Tool_Tip_Text)
 
         Me.LbLLoadCells(ind).Visible = True
         Public_Data.Delay(12)
