@@ -237,7 +237,6 @@ Public Class FrnGeavCenter
                     .Size = New System.Drawing.Size(416, D)
                     .TabIndex = 3
                     .TabStop = False
-                    .Text = "Data of point#0; X, Y, Weight " & CStr(i)
                     .Text = "#" & CStr(i)
                     .Visible = True
                     .Controls.Add(txtX(i))
@@ -389,8 +388,6 @@ Public Class FrnGeavCenter
             txtX(0).Text = (XS / WGTS).ToString(sLengthFormat)
             txtY(0).Text = (YS / WGTS).ToString(sLengthFormat)
             txtWGT(0).Text = WGTS.ToString(sWeightFormat)
-            sCap = "------"
-            sCap = New String("-"c, txtWGT(0).Text.Length)
             sCap = ""
             LbLReport.Text &= "  " & Get_FormatedString(sCap, WgtIndex - LoadCellIndex) & vbCrLf
 
@@ -476,7 +473,6 @@ Public Class FrnGeavCenter
 
             Me.Create_LbLWgtPoints(iLC_size)
 
-            Me.LbLErrMsg.Text = ""
             Me.Do_Samples()
 
             ' Creates your points
@@ -540,7 +536,7 @@ Public Class FrnGeavCenter
     Public Sub CreateReport()
         Dim Out1, Out2, Out3, CapTot, CapCoG As String
         Dim i, l As Integer
-        Dim ind As Integer = 354
+        Dim ind As Integer
         ind = LbLOutput.Left
 
         ' The report labels use Courier New, so columns line up by character count. "Load" plus
@@ -556,8 +552,6 @@ Public Class FrnGeavCenter
 
         'column separators
         Dim sSep_1, sSep_2, sSep_3 As String
-
-        Out3 = " #      (" & Me.cbxWGT_unit.Text & ")      (" & Me.cbxXY_Unit.Text & ")     (" & Me.cbxXY_Unit.Text & ")"
 
         ' The unit row is placed from positions found in Out1 and Out2. It has 8 spaces, then
         ' "(kg)" ending at 14. Next come 20 - 14 = 6 spaces before the length unit, then 29 - 24 =
@@ -734,9 +728,9 @@ Public Class FrnGeavCenter
                 FileOpen(FL, csFileGravCenterConfig, OpenMode.Output)
                 PrintLine(FL, csFileGravCenterConfig)
                 PrintLine(FL, "Number of Load Cells: " & CStr(4))
-                PrintLine(FL, "Length unit: " & CStr("cm"))
+                PrintLine(FL, "Length unit: cm")
                 PrintLine(FL, "Length Digits: " & CStr(2))
-                PrintLine(FL, "Weight unit: " & CStr("kg"))
+                PrintLine(FL, "Weight unit: kg")
                 PrintLine(FL, "Weight Digits: " & CStr(0))
                 PrintLine(FL, "Load Cell Data:")
 
@@ -865,13 +859,6 @@ Public Class FrnGeavCenter
         Dim i As Integer
         Dim XMAx, XMin, YMax, YMin, WMax, WMin As Single
 
-        XMAx = 0
-        XMin = 0
-        YMax = 0
-        YMin = 0
-        WMax = 0
-        WMin = 0
-
         'find free file index
         iFL = FreeFile()
         Do
@@ -939,10 +926,10 @@ Public Class FrnGeavCenter
                 Me.Frm_GraphSettings.txtXMax.Tag = "Old" & XMAx.ToString
                 Me.Frm_GraphSettings.txtXMin.Tag = "Old" & XMin.ToString
 
-                Me.Frm_GraphSettings.fYmax_old = CSng(YMax.ToString)
-                Me.Frm_GraphSettings.fYmin_old = CSng(YMin.ToString)
-                Me.Frm_GraphSettings.fXmax_old = CSng(XMAx.ToString)
-                Me.Frm_GraphSettings.fXmin_old = CSng(XMin.ToString)
+                Me.Frm_GraphSettings.fYmax_old = YMax
+                Me.Frm_GraphSettings.fYmin_old = YMin
+                Me.Frm_GraphSettings.fXmax_old = XMAx
+                Me.Frm_GraphSettings.fXmin_old = XMin
 
                 FileClose(iFL)
 
@@ -985,7 +972,6 @@ Public Class FrnGeavCenter
 
         sLine = LineInput(iFL)
         iX = sLine.IndexOf(sName)
-        iV = -2
         If iX >= 0 Then
             iV = sLine.IndexOf(":")
             If iV > 0 Then
@@ -1115,7 +1101,6 @@ Public Class FrnGeavCenter
         Me.GrGraph.Height = Me.LbLReport.Top + Me.LbLReport.Height - Me.LbLOutput.Top
 
         Init_New_Graph_Interface()
-        Dim iX As Integer = Me.GrGraph.Width
 
         If Me.GrGraph.Visible Then
             LbLReportHeader.Text = "Center of Gravity Graph"
@@ -1179,9 +1164,7 @@ Public Class FrnGeavCenter
                 Exit Sub
             End If
             Dim iCot As Integer = CInt(Me.nudSize.Value)
-            Dim FH As Single
-            Dim FW As Single
-            Dim nCaptionLeft, nCaptionTop, RH As Single
+            Dim RH As Single
             Dim RW As Single
             Dim fHstep As Integer
             Dim fWstep As Integer
@@ -1208,8 +1191,6 @@ Public Class FrnGeavCenter
             Dim fXh_step, fYh_step, YMAx, YMin, XMax, XMin As Single
             Dim RYh As Integer
 
-            fWstep = 0
-
             fHstep = 4
             fWstep = 4
 
@@ -1226,28 +1207,9 @@ Public Class FrnGeavCenter
             Dim myFont As Drawing.Font = PicYscale.Font
             Dim myFont1 As Drawing.Font = PicXscale.Font
 
-            Dim ScaleOffset As Integer
             Dim zy As Single
 
-            RH = 0
-            RW = 0
-            zy = 0
-            FH = 0
-
-            FW = Me.picGraph.Width
-            FH = Me.picGraph.Height
-            nCaptionLeft = picGraph.Left
-            nCaptionTop = picGraph.Top
-
             Me.m_BrushGen = BRUSH_LoadCell
-
-            Dim myAxisPen As Drawing.Pen
-            myAxisPen = New Drawing.Pen(Me.m_Brush, 2)
-
-            Dim myAxisPen1 As Drawing.Pen
-
-            myAxisPen1 = New Drawing.Pen(Me.m_BrushGen, 3)
-
 
             ' Drawing made through CreateGraphics is not kept by the control and is lost on the
             ' next repaint. That is why painting only sets Flag_RedrawGraph and TimerPic redraws.
@@ -1258,21 +1220,15 @@ Public Class FrnGeavCenter
             myGraphics.Clear(Color.White)
 
 
-            Dim LC_i As Integer = 0
-
             Dim LC_Cot As Integer = 4
-            ScaleOffset = 10
-            ScaleOffset += 100 + 10
-
 
             Dim sCaption As String
             Dim Result As String
             Dim xx1, xx2 As Single
-            Dim iZero_Index, [iN] As Integer
+            Dim [iN] As Integer
 
             'Evaluate the gradation of the figures on X and Y axes
             sCaption = "0"
-            iZero_Index = 0
             [iN] = CInt(cbxXY_Digits.Text)
             If [iN] > 0 Then
                 sCaption = "0." & New String("0"c, [iN])
@@ -1280,7 +1236,6 @@ Public Class FrnGeavCenter
 
             '* Do Y Axis
             For i = 1 To fHstep
-                ScaleOffset += 1
                 xx2 = YMin + i * fYh_step
                 zy = Me.GetPicHWgt(xx2)
                 Result = xx2.ToString(sCaption)
@@ -1298,7 +1253,6 @@ Public Class FrnGeavCenter
             Next
 
             zy = 5
-            ScaleOffset += 1110
 
             Me.LbLAutoSize.Text = sYTitle
 
@@ -1309,7 +1263,6 @@ Public Class FrnGeavCenter
             For i = 1 To fWstep
                 xx1 = XMin + i * fXh_step
                 RW = GetPicWWgt(xx1)
-                ScaleOffset += 1
 
                 RYh = CInt(GetPicHWgt(YMAx))
 
@@ -1326,7 +1279,6 @@ Public Class FrnGeavCenter
 
             Next
 
-            ScaleOffset += 2000
             Result = sxTitle
 
             ' XMin plus five steps equals XMax, so the axis title is anchored at the pixel of the
@@ -1456,7 +1408,6 @@ Public Class FrnGeavCenter
 
         Dim iDpicGraph_PicYscale As Integer = 30
         Dim iD_PicYscale As Integer = 10
-        Dim LbL_Unit As String = "LbLUnit.Text"
         Me.LbLAutoSize.Text = CStr(Me.fY_Max) & "W"
         Dim iH_PicXscale, iWOfPicYScale As Integer
         iWOfPicYScale = Me.LbLAutoSize.Width
@@ -1506,13 +1457,11 @@ Public Class FrnGeavCenter
 
         Dim iDpicGraph_PicYscale As Integer = 30
         Dim iD_PicYscale As Integer = 10
-        Dim LbL_Unit As String = "LbLUnit.Text"
         Me.LbLAutoSize.Text = CStr(Me.fY_Max) & "WW"
         Dim iH_PicXscale, iWOfPicYScale As Integer
         iWOfPicYScale = Me.LbLAutoSize.Width
         iH_PicXscale = 25
 
-        Me.GrGraph.Text = Me.Text.Replace("CoG ", "CoG Graphical ")
         Me.GrGraph.Text = ""
         Me.GrGraph.Top = Me.LbLReportCaption1.Top - 10
 
@@ -1549,7 +1498,7 @@ Public Class FrnGeavCenter
         Dim Is_OK As Boolean
 
         Dim iInd As Integer = Me.cbxSampleFiles.SelectedIndex
-        Dim Fn As String = Me.cbxSampleFiles.Text
+        Dim Fn As String
 
         Fn = Me.SamplesFiles(iInd)
         InitMinimax()
@@ -1679,11 +1628,11 @@ Public Class FrnGeavCenter
         If Not Flag_LoadDone Then Exit Sub
 
         If Not FT Then
-            CType(sender, System.Windows.Forms.TextBox).BackColor = Color.Yellow
-            CType(sender, System.Windows.Forms.TextBox).ForeColor = Color.Red
+            sender.BackColor = Color.Yellow
+            sender.ForeColor = Color.Red
         Else
-            CType(sender, System.Windows.Forms.TextBox).BackColor = Color.White
-            CType(sender, System.Windows.Forms.TextBox).ForeColor = Color.Black
+            sender.BackColor = Color.White
+            sender.ForeColor = Color.Black
         End If
 
         For Each ctrl In Coll_WXY
@@ -1761,12 +1710,9 @@ Public Class FrnGeavCenter
         If ind = 0 And Me.StartTimeCoGinVisible <> 0 Then Exit Sub
         Dim FH As Single
         Dim FW As Single
-        Dim fGraphWidth, fGraphHeight As Single
 
         FH = Me.picGraph.Top + 1
         FW = Me.picGraph.Left + 1
-        fGraphWidth = Me.picGraph.Width
-        fGraphHeight = Me.picGraph.Height
 
         Dim sName, Tool_Tip_Text As String
         Dim iX, iY, iSz As Integer
