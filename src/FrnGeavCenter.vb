@@ -1926,7 +1926,7 @@ Public Class FrnGeavCenter
         Dim myAns As DialogResult
         Dim sMsg As String
 
-        If Err.Number = 75 Or Err.Number = 57 Or Err.Number = 5 Or ex.Message.IndexOf("The process cannot acce") >= 0 Then
+        If Err.Number = 75 Or Err.Number = 57 Or Err.Number = 5 Or ex.Message.IndexOf(em_process_cnt_access) >= 0 Then
 
             If LogFL_NApp > 0 Then FileClose(LogFL_NApp)
 
@@ -1951,7 +1951,7 @@ Public Class FrnGeavCenter
         Dim sMsg As String
 
         sCorruptFile = "Bad_" & csFileGravCenterConfig
-        sMsg &= "File ‘" & csFileGravCenterConfig & "’ is corrupt." _
+        sMsg = "File ‘" & csFileGravCenterConfig & "’ is corrupt." _
         & vbCrLf & "The corrupt file is being renamed to " & sCorruptFile & "." _
         & vbCrLf & "Using default values."
 
