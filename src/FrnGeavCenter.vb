@@ -1516,8 +1516,6 @@ Public Class FrnGeavCenter
     Private Sub btnGraphSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGraphSettings.Click
         If Me.Frm_GraphSettings Is Nothing Then
             Me.Frm_GraphSettings = New FrmGraphSettings
-        Else
-
         End If
         Me.get_All_minimax()
 
@@ -1978,7 +1976,6 @@ Public Class FrnGeavCenter
             Dim sFN As String = "C:\Program Files\Internet Explorer\iexplore.exe"
             If File.Exists(sFN) Then
                 Shell(sFN & " http://www.example-weighing.example", AppWinStyle.NormalFocus)
-            Else
             End If
         Catch ex As Exception
             Stop
