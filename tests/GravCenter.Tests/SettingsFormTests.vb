@@ -9,13 +9,12 @@ Public Class SettingsFormTests
     Public Sub InvalidLimitLocksTheInputsOfBothWindowsUntilPutRight()
         Using Frm As FrnGeavCenter = MainForm.Open()
             Dim Limits As FrmGraphSettings = OpenLimits(Frm)
-            Dim Others As Control() = {Limits.txtXMin, Limits.btnOk, Frm.txtX(1), Frm.btnProduceReport, Frm.btnRefreshReport}
+            Dim Others As Control() = {Limits.txtXMin, Limits.btnOk, Frm.txtX(1), Frm.btnProduceReport, Frm.btnRefreshReport, Frm.nudSize}
             Limits.txtXMax.Text = "abc"
             Assert.Equal("Invalid Value", Limits.LbLErrMsg.Text)
             Assert.True(Limits.LbLErrMsg.Visible And Limits.txtXMax.Enabled)
             Assert.Equal(Color.Yellow, Limits.txtXMax.BackColor)
             Assert.All(Others, Sub(Ctrl) Assert.False(Ctrl.Enabled))
-            Assert.False(Frm.nudSize.Enabled)
             Limits.txtXMax.Text = "600"
             Assert.False(Limits.LbLErrMsg.Visible)
             Assert.Equal(Color.White, Limits.txtXMax.BackColor)
