@@ -1462,6 +1462,7 @@ Public Class FrnGeavCenter
         iWOfPicYScale = Me.LbLAutoSize.Width
         iH_PicXscale = 25
 
+        Me.GrGraph.Text = Me.Text.Replace("CoG ", "CoG Graphical ")
         Me.GrGraph.Text = ""
         Me.GrGraph.Top = Me.LbLReportCaption1.Top - 10
 
